@@ -112,6 +112,22 @@ Module IXREREN_Kas_Module
     End Sub
 
     ''' <summary>
+    ''' Reads the 10 lines of the message dialog's texts into MsgtxtBle, the way Czytaj_MsgKas does.
+    ''' </summary>
+    Public Sub Czytaj_MsgBle()
+        Select Case Jezyk
+            Case 0
+                FileOpen(1, Application.StartupPath & "\B2_Blepl.txt", OpenMode.Input)
+            Case 1
+                FileOpen(1, Application.StartupPath & "\B2_Blegb.txt", OpenMode.Input)
+        End Select
+        For i As Integer = 1 To 10
+            MsgtxtBle(i) = LineInput(1)
+        Next i
+        FileClose(1)
+    End Sub
+
+    ''' <summary>
     ''' The result always uses a point as decimal separator, even where the current culture formats
     ''' 1.5 as "1,5".
     ''' </summary>

@@ -32,7 +32,8 @@ Module IXREREN_Kas_Rama
     Public Jminp(13), Jmaxp(13), Jminn(13), Jmaxn(13), Jmin(13), Jmax(13)
     Dim TabWpR(13, 39), TabWnR(13, 39), TabWp(13, 39), TabWn(13, 39)
     Dim TabU1(3, 39), TabU2(3, 39), TabU3(3, 39), TabU4(3, 39)
-    Dim T_PRap(13), T_PRan(13), T_MRp(13), T_MRn(13)
+    Dim T_PRap(13), T_PRan(13)
+    Public T_MRp(13), T_MRn(13)
     Dim TabugieP(3, 13, 39), TabugieN(3, 13, 39), TabugieR(3, 13, 39), TabugieS(3, 13, 39)
 
     Dim Warunek(30), TabU1p(13, 39), TabU1n(13, 39), WykorzUg(5)
@@ -297,6 +298,9 @@ Module IXREREN_Kas_Rama
             MS(i + 1) = Mp
             Tl(i) = d1 * c12 - d2 * c6 - d3 * c12 - d4 * c6 + Pa(i)
             Tp(i) = d1 * c12 - d2 * c6 - d3 * c12 - d4 * c6 - Pb(i)
+            ' Support i+1 seen from span i's right end (MD, VD) and from span i+1's left end (MG, VG).
+            MD1(i) = Mp : MD2(i) = Mp : VD(i) = Tp(i)
+            If i > 1 Then MG1(i - 1) = Ml : MG2(i - 1) = Ml : VG(i - 1) = Tl(i)
             ' A reaction is this span's left shear minus the previous span's right shear. Two
             ' equal spans under q give 3qL/8, 5qL/4 and 3qL/8.
             RR(i) = RR(i) + Tl(i)
@@ -371,6 +375,66 @@ Module IXREREN_Kas_Rama
             End If
         Next i
     End Sub
+    ''' <summary>
+    ''' Reads the sheet catalogue Baza\BP2Kat.dan: Ile_t, then one row per sheet and thickness.
+    ''' </summary>
+    Public Sub Czytaj_Kat()
+        FileOpen(1, Application.StartupPath & "\Baza\BP2Kat.dan", OpenMode.Input)
+        Input(1, Ile_t)
+        For i As Integer = 1 To Ile_t
+            Input(1, Typ(i)) : Input(1, Lista_blach(i)) : Input(1, tk(i)) : Input(1, gk(i))
+            Input(1, Jminp(i)) : Input(1, Jmaxp(i)) : Input(1, Jminn(i)) : Input(1, Jmaxn(i))
+            Input(1, T_PRap(i)) : Input(1, T_PRan(i)) : Input(1, T_MRp(i)) : Input(1, T_MRn(i)) : Input(1, T_VR(i))
+        Next
+        FileClose(1)
+    End Sub
+
+    ''' <summary>
+    ''' The design run behind Oblicz: equal spans L under full load, the beam for the characteristic
+    ''' (MD_CH) and the design load (RR, MS, MD), then each catalogue row (only Nr_t for Szuka = 3).
+    ''' Rows that pass, or the chosen row whatever its result, go into NazOK ... WykorzU from 1.
+    ''' </summary>
+    Public Sub Wymiaruj()
+        Dim WW, WU, Li As Double
+        Dim i, r
+        For i = 1 To 3
+            LSt(i) = L : aobc(i) = 0 : bobc(i) = L
+        Next
+        i_ana = 0 : BelkaSt(2)
+        i_ana = 1 : BelkaSt(2)
+
+        nrOK = 0 : ilekka = 0 : NazOK(1) = ""
+        For r = 1 To Ile_t
+            If Szuka = 3 And r <> Nr_t Then Continue For
+            If Pozytyw Then
+                NosnBZp(tk(r), b, T_PRap(r), T_MRp(r), T_MRn(r), T_VR(r))
+                Jmin(r) = Jminp(r) : Jmax(r) = Jmaxp(r)
+            Else
+                NosnBZn(tk(r), b, T_PRan(r), T_MRp(r), T_MRn(r), T_VR(r))
+                Jmin(r) = Jminn(r) : Jmax(r) = Jmaxn(r)
+            End If
+            WW = Warunek(1)
+            For i = 2 To Liczba_war
+                WW = Max(WW, Warunek(i))
+            Next
+            ' Deflection f = 5/48 M L² / (E J) in m, with E = 210 000 N/mm² in kN/m² and J from
+            ' cm4/m to m4/m, against the limit L/150, L/200 or L/300.
+            WU = 0
+            For i = 1 To Liczba_przes
+                Li = LSt(i) * 0.001
+                WU = Max(WU, 5 / 48 * MD_CH(i) * Li * Li / (210000000.0 * Jmin(r) * 0.00000001) / (Li / Choose(Ugie, 150, 200, 300)))
+            Next
+            If Szuka = 3 Or (WW <= If(Fire_yes = 1, Fire_lim, 1) And WU <= 1) Then
+                nrOK = nrOK + 1
+                NazOK(nrOK) = Lista_blach(r) : tOK(nrOK) = tk(r) : GOK(nrOK) = gk(r)
+                JminOK(nrOK) = Jmin(r) : JmaxOK(nrOK) = Jmax(r)
+                WykorzW(nrOK) = WW : WykorzU(nrOK) = WU
+                If ilekka = 0 OrElse gk(r) < GOK(ilekka) Then ilekka = nrOK
+                If Szuka = 3 Then Ident = Lista_blach(r) : Nr_wybr_blachy = Typ(r)
+            End If
+        Next
+    End Sub
+
     Public Sub NosnBZp(ByVal tw As Single, ByVal b As Single, ByVal PRsp As Single, ByVal MRp As Single, ByVal MRn As Single, ByVal VR As Single)
         Dim Axp As Double, k8 As Double, k10 As Double, k11r As Double
         Dim i

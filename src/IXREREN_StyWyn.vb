@@ -282,6 +282,20 @@ Public Class IXREREN_StyWyn
         fs.Close()
     End Sub
 
+    Private Sub tbrZapiszEMF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbrZapiszEMF.Click
+        Dim iRet1 As Integer
+        FileOpen(1, Application.StartupPath + "\W_KK.txt", OpenMode.Output) '1
+        Print(1, "2, 1.0, 0.5, 0.9", vbCrLf)
+        Print(1, Application.StartupPath + "\B2_St.wyd", vbCrLf)
+        Print(1, Application.StartupPath + "\B2_St1.wyd", vbCrLf)
+        FileClose(1)
+        Zapis_dla98BP2Sty()
+        iRet1 = Shell("""" + Application.StartupPath + "\W98_prt.exe"" """ + Application.StartupPath + "\W_KK.txt" + """", vbHide, True, 10000)
+        fs = New FileStream(Application.StartupPath & "\$a2.emf", FileMode.Open, FileAccess.Read)
+        PictureBox1.Image = Bitmap.FromStream(fs)
+        fs.Close()
+    End Sub
+
     ''' <summary>
     ''' Kontynuacja is set False only here. Load and tbrWroc set it True.
     ''' </summary>
