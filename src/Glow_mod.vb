@@ -163,7 +163,6 @@ L0:
                 kan = New System.IO.StreamWriter((P1S) & "\BP.wyd", False, System.Text.Encoding.Unicode)
             End If
             kan.WriteLine("14,178.,0.,0,1")
-            kan.WriteLine("14,178.,0.,0,1")
             kan.WriteLine("14,178.,0.,1,1")
             kan.WriteLine("14,178.,$0.,0,1")
             kan.WriteLine("14,178.,$-0.1,0")

@@ -56,15 +56,13 @@ Public Class IXREREN_DL14
             Case 4
                 ' "##00" always prints at least two digits and rounds any fraction, e.g. 7 gives
                 ' "07" and 12.6 gives "13".
-                MsgtxtBle(4) = MsgtxtBle(4) & Format(bk(1), "##00") & "mm"
-                Label1.Text = MsgtxtBle(4)
+                Label1.Text = MsgtxtBle(4) & Format(bk(1), "##00") & "mm"
                 Label1.Visible = True
                 Picture2_1.Visible = True
 
             Case 5
 
-                MsgtxtBle(5) = MsgtxtBle(5) & Format(bk(IXREREN_Kas_Rama.Ile_b), "##00") & "mm"
-                Label1.Text = MsgtxtBle(5)
+                Label1.Text = MsgtxtBle(5) & Format(bk(IXREREN_Kas_Rama.Ile_b), "##00") & "mm"
                 Label1.Visible = True
                 Picture2_1.Visible = True
 

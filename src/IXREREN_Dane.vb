@@ -23,7 +23,8 @@ Public Class IXREREN_Dane
             cboBlacha.Items.Add(Lista_blach(i) & "  t = " & Format(tk(i), "0.00"))
         Next
         cboBlacha.SelectedIndex = Nr_t - 1
-        cboJezyk.SelectedIndex = Jezyk
+        ' Jezyk 2 to 6 from B2Main.cfg have no entry in the list and leave it unselected.
+        If Jezyk < cboJezyk.Items.Count Then cboJezyk.SelectedIndex = Jezyk
     End Sub
 
     Private Sub cboJezyk_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboJezyk.SelectedIndexChanged

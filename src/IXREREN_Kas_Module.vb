@@ -6,8 +6,8 @@ Module IXREREN_Kas_Module
     Public Const kNm = " kN/m"
 
     'Szukanie folderu TEMP
-    Private Declare Function GetTempPath Lib "kernel32" Alias "GetTempPathA" (ByVal nBufferLength As Long, ByVal lpBuffer As String) As Long
-    Declare Function GetVersion Lib "kernel32" Alias "GetVersion" () As Long
+    Private Declare Function GetTempPath Lib "kernel32" Alias "GetTempPathA" (ByVal nBufferLength As Integer, ByVal lpBuffer As String) As Integer
+    Declare Function GetVersion Lib "kernel32" Alias "GetVersion" () As Integer
     Dim buffer As String
     Dim length, err As Integer
     Public Liczba_przes As Object
@@ -92,12 +92,12 @@ Module IXREREN_Kas_Module
 
     Public Sub Czytaj_MsgKas()
 
-        ' Only 0, 1 and 2 open a file; for any other Jezyk file number 1 stays closed and the
-        ' reads below throw.
+        ' Languages 3 to 6 have no file of their own and read the English texts; for any Jezyk
+        ' outside 0 to 6 file number 1 stays closed and the reads below throw.
         Select Case Jezyk
             Case 0
                 FileOpen(1, Application.StartupPath & "\B2_Kaspl.txt", OpenMode.Input)
-            Case 1
+            Case 1, 3 To 6
                 FileOpen(1, Application.StartupPath & "\B2_Kasgb.txt", OpenMode.Input)
             Case 2
                 FileOpen(1, Application.StartupPath & "\B2_Kasro.txt", OpenMode.Input)
@@ -118,7 +118,7 @@ Module IXREREN_Kas_Module
         Select Case Jezyk
             Case 0
                 FileOpen(1, Application.StartupPath & "\B2_Blepl.txt", OpenMode.Input)
-            Case 1
+            Case 1 To 6
                 FileOpen(1, Application.StartupPath & "\B2_Blegb.txt", OpenMode.Input)
         End Select
         For i As Integer = 1 To 10
@@ -173,27 +173,27 @@ Module IXREREN_Kas_Module
     Dim idProg As Long
     Dim iExit As Long
 
-    Private Declare Function WaitForSingleObject& Lib "kernel32" _
-      (ByVal hHandle As Long, ByVal dwMilliseconds As Long)
+    Private Declare Function WaitForSingleObject% Lib "kernel32" _
+      (ByVal hHandle As IntPtr, ByVal dwMilliseconds As Integer)
 
-    Private Declare Function OpenProcess& Lib "kernel32" _
-      (ByVal dwAccess As Long, ByVal fInherit As Integer, _
-      ByVal hObject As Long)
+    Private Declare Function OpenProcess Lib "kernel32" _
+      (ByVal dwAccess As Integer, ByVal fInherit As Integer, _
+      ByVal hObject As Integer) As IntPtr
 
-    Private Declare Function CloseHandle& Lib "kernel32" _
-      (ByVal hObject As Long)
+    Private Declare Function CloseHandle% Lib "kernel32" _
+      (ByVal hObject As IntPtr)
 
     Function WaitForProcess(ByVal taskId As Long, _
         Optional ByVal milliseconds As Long = -1) As Boolean
         Const SYNCHRONIZE = &H100000
-        Dim hProcess As Long
+        Dim hProcess As IntPtr
 
         hProcess = OpenProcess(SYNCHRONIZE, -1, taskId)
         WaitForProcess = WaitForSingleObject(hProcess, milliseconds) <> -1
         Call CloseHandle(hProcess)
     End Function
     Function TemporaryDirectory() As String
-
+        buffer = Space(261)
         length = GetTempPath(Len(buffer), buffer)
         TemporaryDirectory = Left(buffer, length)
 

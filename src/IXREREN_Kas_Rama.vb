@@ -605,11 +605,10 @@ Module IXREREN_Kas_Rama
 
 
             Liczba_war = Liczba_war + 1
-            ' Sum of squares without a square root. It reaches 1 where the root form does, but is
-            ' smaller below that: ratios 0.3 and 0.4 give 0.25 instead of 0.5.
-            Warunek(Liczba_war) = MD1(i) * MD1(i) / (MRp * MRp) + VD(i) * VD(i) / (VR * VR)
+            ' Moment and shear combined as a vector sum, as in NosnBZp: ratios 0.3 and 0.4 give 0.5.
+            Warunek(Liczba_war) = Sqrt(MD1(i) * MD1(i) / (MRp * MRp) + VD(i) * VD(i) / (VR * VR))
             Liczba_war = Liczba_war + 1
-            Warunek(Liczba_war) = MG2(i) * MG2(i) / (MRp * MRp) + VG(i) * VG(i) / (VR * VR)
+            Warunek(Liczba_war) = Sqrt(MG2(i) * MG2(i) / (MRp * MRp) + VG(i) * VG(i) / (VR * VR))
         Next
     End Sub
 

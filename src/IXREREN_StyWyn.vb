@@ -146,7 +146,7 @@ Public Class IXREREN_StyWyn
         ' shows whatever $a2.emf holds afterwards.
         iRet1 = Shell("""" + Application.StartupPath + "\W98_prt.exe"" """ + Application.StartupPath + "\W_KK.txt" + """", vbHide, True, 10000)
         fs = New FileStream(Application.StartupPath & "\$a2.emf", FileMode.Open, FileAccess.Read)
-        PictureBox1.Image = Bitmap.FromStream(fs)
+        PictureBox1.Image = New Bitmap(Bitmap.FromStream(fs))
         fs.Close()
     End Sub
     Private Sub tbrWroc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbrWroc.Click
@@ -264,7 +264,7 @@ Public Class IXREREN_StyWyn
         Zapis_dla98BP2Sty()
         iRet1 = Shell("""" + Application.StartupPath + "\W98_prt.exe"" """ + Application.StartupPath + "\W_KK.txt" + """", vbHide, True, 10000)
         fs = New FileStream(Application.StartupPath & "\$a2.emf", FileMode.Open, FileAccess.Read)
-        PictureBox1.Image = Bitmap.FromStream(fs)
+        PictureBox1.Image = New Bitmap(Bitmap.FromStream(fs))
         fs.Close()
     End Sub
 
@@ -278,7 +278,7 @@ Public Class IXREREN_StyWyn
         Zapis_dla98BP2Sty()
         iRet1 = Shell("""" + Application.StartupPath + "\W98_prt.exe"" """ + Application.StartupPath + "\W_KK.txt" + """", vbHide, True, 10000)
         fs = New FileStream(Application.StartupPath & "\$a2.emf", FileMode.Open, FileAccess.Read)
-        PictureBox1.Image = Bitmap.FromStream(fs)
+        PictureBox1.Image = New Bitmap(Bitmap.FromStream(fs))
         fs.Close()
     End Sub
 
@@ -292,7 +292,7 @@ Public Class IXREREN_StyWyn
         Zapis_dla98BP2Sty()
         iRet1 = Shell("""" + Application.StartupPath + "\W98_prt.exe"" """ + Application.StartupPath + "\W_KK.txt" + """", vbHide, True, 10000)
         fs = New FileStream(Application.StartupPath & "\$a2.emf", FileMode.Open, FileAccess.Read)
-        PictureBox1.Image = Bitmap.FromStream(fs)
+        PictureBox1.Image = New Bitmap(Bitmap.FromStream(fs))
         fs.Close()
     End Sub
 

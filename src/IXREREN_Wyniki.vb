@@ -361,7 +361,7 @@ Public Class IXREREN_Wyniki
         ' opened, and FileMode.Open throws if that file does not exist.
         PidWin = Shell("""" & Application.StartupPath & "\W98_prt.exe"" """ & Application.StartupPath & "\W_KK.txt""", AppWinStyle.Hide, True, 10000)
         fs = New FileStream(Application.StartupPath & "\$a1.emf", FileMode.Open, FileAccess.Read)
-        Me.PictureBox1.Image = Image.FromStream(fs)
+        Me.PictureBox1.Image = New Bitmap(Image.FromStream(fs))
         fs.Close()
     End Sub
 
@@ -388,7 +388,7 @@ Public Class IXREREN_Wyniki
 
         PidWin = Shell("""" & Application.StartupPath & "\W98_prt.exe"" """ & Application.StartupPath & "\W_KK.txt""", AppWinStyle.Hide, True, 10000)
         fs = New FileStream(Application.StartupPath & "\$a1.emf", FileMode.Open, FileAccess.Read)
-        Me.PictureBox1.Image = Image.FromStream(fs)
+        Me.PictureBox1.Image = New Bitmap(Image.FromStream(fs))
         fs.Close()
     End Sub
 
@@ -410,7 +410,7 @@ Public Class IXREREN_Wyniki
         Zapis_dla_98BBX()
         PidWin = Shell("""" & Application.StartupPath & "\W98_prt.exe"" """ & Application.StartupPath & "\W_KK.txt""", AppWinStyle.Hide, True, 10000)
         fs = New FileStream(Application.StartupPath & "\$a1.emf", FileMode.Open, FileAccess.Read)
-        Me.PictureBox1.Image = Image.FromStream(fs)
+        Me.PictureBox1.Image = New Bitmap(Image.FromStream(fs))
         fs.Close()
     End Sub
 
@@ -427,7 +427,7 @@ Public Class IXREREN_Wyniki
         Zapis_dla_98BBX()
         PidWin = Shell("""" & Application.StartupPath & "\W98_prt.exe"" """ & Application.StartupPath & "\W_KK.txt""", AppWinStyle.Hide, True, 10000)
         fs = New FileStream(Application.StartupPath & "\$a1.emf", FileMode.Open, FileAccess.Read)
-        Me.PictureBox1.Image = Image.FromStream(fs)
+        Me.PictureBox1.Image = New Bitmap(Image.FromStream(fs))
         fs.Close()
 
     End Sub
@@ -472,7 +472,7 @@ Public Class IXREREN_Wyniki
 
         PidWin = Shell("""" & Application.StartupPath & "\W98_prt.exe"" """ & Application.StartupPath & "\W_KK.txt""", AppWinStyle.Hide, True, 10000)
         fs = New FileStream(Application.StartupPath & "\$a1.emf", FileMode.Open, FileAccess.Read)
-        Me.PictureBox1.Image = Image.FromStream(fs)
+        Me.PictureBox1.Image = New Bitmap(Image.FromStream(fs))
         fs.Close()
     End Sub
 

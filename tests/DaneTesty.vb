@@ -52,6 +52,20 @@ Public Class DaneTesty
         Assert.True(d.Visible)
         d.Close()
     End Sub
+
+    <Fact>
+    Public Sub Start_z_jezykiem_spoza_listy_czyta_teksty_angielskie()
+        Jezyk = 4 : Zapisz_Jezyk()
+        Dim d = Formy.IXREREN_Dane
+        Try
+            d.Show()
+            Assert.Equal({"RESULTS", "The overlap must lie between"}, {Msgtxt(10), MsgtxtBle(9)})
+            Assert.Equal(-1, d.cboJezyk.SelectedIndex)
+        Finally
+            d.Close()
+            Jezyk = 0 : Zapisz_Jezyk()
+        End Try
+    End Sub
 End Class
 
 ' The rules that the design run rests on.
@@ -103,7 +117,7 @@ Public Class RamaTesty
     End Sub
 
     <Fact>
-    Public Sub NosnBZn_zawsze_k11r_i_suma_kwadratow_bez_pierwiastka()
+    Public Sub NosnBZn_zawsze_k11r_i_M_i_V_pod_pierwiastkiem()
         Liczba_przes = 2 : RR(1) = 1 : RR(3) = 1 : MD(1) = 1 : MD(2) = 1
         MG1(1) = -1 : MG2(1) = -1 : VG(1) = 1 : RR(2) = 1
         NosnBZn(1, 100, 5, 4, 3, 10)
@@ -112,7 +126,8 @@ Public Class RamaTesty
         MD2(1) = -4.8 : RR(2) = 0.1 / k10 : MD1(1) = 1.2 : VD(1) = 4
         NosnBZn(1, 100, 5, 4, 3, 10)
         Assert.Equal(1.04, Warunek(7), 6)
-        Assert.Equal(0.25, Warunek(9), 6)
+        ' M/MRp = 0.3 and V/VR = 0.4 give 0.5.
+        Assert.Equal(0.5, Warunek(9), 6)
     End Sub
 
     <Fact>

@@ -17,7 +17,8 @@ Public Class WynikiTesty
             Assert.Equal("-2", PierwszePole())
             Dim Arkusz As String = Plik("Pla.wyd")
             Assert.Contains("TR50  t = 0.75 mm  G = 0.075 kN/m", Arkusz)
-            Assert.Contains("Wykorzystanie nośności   47.5%", Arkusz)
+            ' Support: M = qL²/8 = 1.69 against MRp = 3.55 with V = 5qL/8 = 2.81 against VR = 38.
+            Assert.Contains("Wykorzystanie nośności   48.1%", Arkusz)
             ' The page that the stand-in drew, 180 units at 5 pixels each.
             Assert.True(File.Exists(Path.Combine(Application.StartupPath, "$a1.emf")))
             Assert.Equal(900, w.PictureBox1.Image.Width)
@@ -95,6 +96,24 @@ Public Class DialogIPlikiTesty
         Odpowiedz(d, Sub() d.btnWroc.PerformClick())
         d.ShowDialog()
         Assert.False(Kontynuacja)
+    End Sub
+
+    <Fact>
+    Public Sub Komunikat_4_i_5_nie_dopisuje_szerokosci_drugi_raz()
+        Dim d = Formy.IXREREN_DL14
+        bk(1) = 80 : bk(2) = 200 : IXREREN_Kas_Rama.Ile_b = 2
+        For Each p In {New With {.Styl = 4, .Tekst = MsgtxtBle(4) & "80mm"}, New With {.Styl = 5, .Tekst = MsgtxtBle(5) & "200mm"}}
+            DL14StyL = p.Styl
+            For i As Integer = 1 To 2
+                Dim Etykieta As String = Nothing
+                Odpowiedz(d, Sub()
+                                 Etykieta = d.Label1.Text
+                                 d.btnWroc.PerformClick()
+                             End Sub)
+                d.ShowDialog()
+                Assert.Equal(p.Tekst, Etykieta)
+            Next
+        Next
     End Sub
 
     <Fact>
