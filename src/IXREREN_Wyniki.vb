@@ -11,11 +11,11 @@ Public Class IXREREN_Wyniki
     ''' line that sets its position and style. From the top block down, Akty holds the current
     ''' vertical position, and every text line moves it on by about 4.5.
     ''' </summary>
-    Private Sub Zapis_dla_98BBX()
-        Dim pytanie, naz_ob As String
+    Private Sub Zapis_dla98BP2()
+        Dim wiersz, naz_ob As String
         Dim DrukDod As Integer
 
-        Dim Gablota As Boolean
+        Dim Gwiazdka As Boolean
 
         'Pla.wyd:
         FileOpen(1, Application.StartupPath & "\Pla.wyd", OpenMode.Output)
@@ -122,13 +122,13 @@ Public Class IXREREN_Wyniki
         Print(1, Msgtxt(8) & "  " & naz_ob & vbNewLine)
 
         If KodPrzes = 1 Or KodPrzes = 2 Then
-            Print(1, "3,5.," & naszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
+            Print(1, "3,5.," & NaszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
             Print(1, Msgtxt(9) & "  " & b & " mm" & vbNewLine)
             Akty = Akty + 4.5
         End If
 
         If Fire_yes = 1 Then
-            Print(1, "3,5.," & naszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
+            Print(1, "3,5.," & NaszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
             ' FormatPercent scales by 100, so a Fire_lim of 0.85 prints as 85.0%.
             Print(1, Msgtxt(22) & "  " & FormatPercent(Fire_lim, 1) & vbNewLine)
             Akty = Akty + 4.5
@@ -136,19 +136,19 @@ Public Class IXREREN_Wyniki
         End If
 
         Akty = Akty + 2
-        Print(1, "3,5.," & naszFor(Akty, "##0.0") & ",1,2.7,5.5,1.,0.,0,0,0,700,5" & vbNewLine)
+        Print(1, "3,5.," & NaszFor(Akty, "##0.0") & ",1,2.7,5.5,1.,0.,0,0,0,700,5" & vbNewLine)
         Print(1, Msgtxt(10) & vbNewLine)
         Akty = Akty + 4.5
         ' The single profile line for Szuka = 3 goes before the Select, and Case 3 below then adds
         ' its utilisation from index 1.
         If Szuka = 3 Then
             'jeden profil
-            Print(1, "3,5.," & naszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
+            Print(1, "3,5.," & NaszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
             Print(1, Msgtxt(23) & ":  " & Ident & "    t = " & Format(tOK(1), "0.00") & " mm" & vbNewLine)
             ' A "*" in any printed profile name sets DrukDod, which adds the Msgtxt(40) note at
             ' the end of the sheet.
-            Gablota = Ident.Contains("*")
-            If Gablota Then DrukDod = 1
+            Gwiazdka = Ident.Contains("*")
+            If Gwiazdka Then DrukDod = 1
 
             Akty = Akty + 4.5
             Nazwa_profilu = Ident
@@ -160,56 +160,56 @@ Public Class IXREREN_Wyniki
 
             Case 1
                 Akty = Akty + 4.5
-                Print(1, "3,5.," & naszFor(Akty, "##0.0") & ",1,1.5,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
+                Print(1, "3,5.," & NaszFor(Akty, "##0.0") & ",1,1.5,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
                 ' An empty first name means no profile qualified, and only the Msgtxt(14) line is
                 ' printed.
                 If NazOK(1) = "" Then
-                    pytanie = Msgtxt(14)
-                    Print(1, pytanie & vbNewLine)
+                    wiersz = Msgtxt(14)
+                    Print(1, wiersz & vbNewLine)
                 Else
-                    pytanie = NazOK(ilekka) & "  t = " & Format(tOK(ilekka), "#0.00") & " mm"
+                    wiersz = NazOK(ilekka) & "  t = " & Format(tOK(ilekka), "#0.00") & " mm"
                     Nazwa_profilu = NazOK(ilekka)
-                    Gablota = NazOK(ilekka).Contains("*")
-                    If Gablota Then DrukDod = 1
+                    Gwiazdka = NazOK(ilekka).Contains("*")
+                    If Gwiazdka Then DrukDod = 1
 
                     Grubot = tOK(ilekka)
 
-                    pytanie = pytanie & "  G = " & Format(GOK(ilekka), "##0.000") & " kN/m"
-                    Print(1, pytanie & vbNewLine)
+                    wiersz = wiersz & "  G = " & Format(GOK(ilekka), "##0.000") & " kN/m"
+                    Print(1, wiersz & vbNewLine)
                     Wykladnik("2")
 
                     'Moment zag Jmin
-                    pytanie = " = " & Format(JminOK(ilekka), "#0.000") & " cm"
-                    Print(1, "3,," & naszFor(Akty, "##0.0") & ",1,1.5,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
+                    wiersz = " = " & Format(JminOK(ilekka), "#0.000") & " cm"
+                    Print(1, "3,," & NaszFor(Akty, "##0.0") & ",1,1.5,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
                     Print(1, "  J" & vbNewLine)
                     IndexL("ymin")
-                    Print(1, "3,," & naszFor(Akty, "##0.0") & ",1,1.5,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
-                    Print(1, pytanie & vbNewLine)
+                    Print(1, "3,," & NaszFor(Akty, "##0.0") & ",1,1.5,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
+                    Print(1, wiersz & vbNewLine)
                     Wykladnik("4")
 
                     'Moment zag Jmax
-                    pytanie = " = " & Format(JmaxOK(ilekka), "#0.000") & " cm"
-                    Print(1, "3,," & naszFor(Akty, "##0.0") & ",1,1.5,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
+                    wiersz = " = " & Format(JmaxOK(ilekka), "#0.000") & " cm"
+                    Print(1, "3,," & NaszFor(Akty, "##0.0") & ",1,1.5,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
                     Print(1, "/m  J" & vbNewLine)
                     IndexL("ymax")
-                    Print(1, "3,," & naszFor(Akty, "##0.0") & ",1,1.5,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
-                    Print(1, pytanie & vbNewLine)
+                    Print(1, "3,," & NaszFor(Akty, "##0.0") & ",1,1.5,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
+                    Print(1, wiersz & vbNewLine)
                     Wykladnik("4")
-                    pytanie = "/m"
-                    If bmax1(ilekka) > 0 Then pytanie = pytanie & " (" & Msgtxt(20) & " b=" & Format(bmax1(ilekka), "###0") & " mm)"
-                    If DrukdodL1(ilekka) > 0 Then pytanie = pytanie & " (" & Msgtxt(20) & " L=" & Format(DrukdodL1(ilekka), "####0") & " mm)"
+                    wiersz = "/m"
+                    If bmax1(ilekka) > 0 Then wiersz = wiersz & " (" & Msgtxt(20) & " b=" & Format(bmax1(ilekka), "###0") & " mm)"
+                    If DrukdodL1(ilekka) > 0 Then wiersz = wiersz & " (" & Msgtxt(20) & " L=" & Format(DrukdodL1(ilekka), "####0") & " mm)"
 
 
-                    Print(1, "3,," & naszFor(Akty, "##0.0") & ",1,1.5,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
-                    Print(1, pytanie & vbNewLine)
+                    Print(1, "3,," & NaszFor(Akty, "##0.0") & ",1,1.5,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
+                    Print(1, wiersz & vbNewLine)
 
                     'wykorzystanie nosnosci blachy
 
                     Akty = Akty + 4.5
-                    Print(1, "3,5.," & naszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
+                    Print(1, "3,5.," & NaszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
                     Print(1, Msgtxt(17) & Msgtxt(18) & "   " & FormatPercent(WykorzW(ilekka), 1) & vbNewLine)
                     Akty = Akty + 4.5
-                    Print(1, "3,5.," & naszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
+                    Print(1, "3,5.," & NaszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
                     Print(1, Msgtxt(17) & Msgtxt(19) & "   " & FormatPercent(WykorzU(ilekka), 1) & vbNewLine)
 
 
@@ -220,29 +220,29 @@ Public Class IXREREN_Wyniki
                 Akty = Akty + 4.5
                 ' With nrOK = 0 the table is replaced by the Msgtxt(14) line.
                 If nrOK = 0 Then
-                    Print(1, "3,5.," & naszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
+                    Print(1, "3,5.," & NaszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
                     Print(1, Msgtxt(14) & vbNewLine)
                     Akty = Akty + 4.5
 
 
                 Else
-                    Print(1, "3,48.0," & naszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
+                    Print(1, "3,48.0," & NaszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
                     Print(1, Msgtxt(15) & vbNewLine)
 
                     Akty = Akty + 4.5
                     ' The unit headers are written with command 8 at 0. Only Jezyk = 3 restores it
                     ' to 1, so for other languages it stays 0 for the rest of the file.
                     Print(1, "8, 0" & vbNewLine)
-                    Print(1, "3,50.0," & naszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
+                    Print(1, "3,50.0," & NaszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
                     Print(1, " kN/m" & vbNewLine)
                     Wykladnik("2")
-                    Print(1, "3,," & naszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
+                    Print(1, "3,," & NaszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
                     Print(1, "    cm" & vbNewLine)
                     Wykladnik("4")
-                    Print(1, "3,," & naszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
+                    Print(1, "3,," & NaszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
                     Print(1, "/m      cm" & vbNewLine)
                     Wykladnik("4")
-                    Print(1, "3,," & naszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
+                    Print(1, "3,," & NaszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
                     Print(1, "/m      " & vbNewLine)
                     If Jezyk = 3 Then Print(1, "8, 1" & vbNewLine)
                     Print(1, "3,,,1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
@@ -252,46 +252,46 @@ Public Class IXREREN_Wyniki
                     ' Table rows start at x = 4 for the name and x = 31 for the values. Each row
                     ' advances 4.4, so 3 rows add 13.2 to Akty.
                     For i1 As Integer = 1 To nrOK
-                        Print(1, "3,4.," & naszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5" & vbNewLine)
+                        Print(1, "3,4.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5" & vbNewLine)
                         Print(1, NazOK(i1) & vbNewLine)
-                        Gablota = NazOK(i1).Contains("*")
-                        If Gablota Then DrukDod = 1
+                        Gwiazdka = NazOK(i1).Contains("*")
+                        If Gwiazdka Then DrukDod = 1
 
 
-                        pytanie = "t = " & Format(tOK(i1), "#0.00") & " mm"
-                        pytanie = pytanie & "   " & Format(GOK(i1), "#0.000")
+                        wiersz = "t = " & Format(tOK(i1), "#0.00") & " mm"
+                        wiersz = wiersz & "   " & Format(GOK(i1), "#0.000")
                         ' Fewer decimals for larger values keep the column narrow: 7.1234 prints
                         ' 7.123, 45.678 prints 45.68, and 123.46 prints 123.5.
                         Select Case JminOK(i1)
                             Case Is < 10
-                                pytanie = pytanie & "     " & Format(JminOK(i1), "###.000")
+                                wiersz = wiersz & "     " & Format(JminOK(i1), "###.000")
                             Case Is < 100
-                                pytanie = pytanie & "     " & Format(JminOK(i1), "###.00")
+                                wiersz = wiersz & "     " & Format(JminOK(i1), "###.00")
                             Case Else
-                                pytanie = pytanie & "     " & Format(JminOK(i1), "###.0")
+                                wiersz = wiersz & "     " & Format(JminOK(i1), "###.0")
                         End Select
 
                         Select Case JmaxOK(i1)
                             Case Is < 10
-                                pytanie = pytanie & "     " & Format(JmaxOK(i1), "###.000")
+                                wiersz = wiersz & "     " & Format(JmaxOK(i1), "###.000")
                             Case Is < 100
-                                pytanie = pytanie & "     " & Format(JmaxOK(i1), "###.00")
+                                wiersz = wiersz & "     " & Format(JmaxOK(i1), "###.00")
 
                             Case Else
-                                pytanie = pytanie & "     " & Format(JmaxOK(i1), "###.0")
+                                wiersz = wiersz & "     " & Format(JmaxOK(i1), "###.0")
                         End Select
 
-                        pytanie = pytanie & "         " & FormatPercent(WykorzW(i1), 1)
-                        pytanie = pytanie & "            " & FormatPercent(WykorzU(i1), 1)
+                        wiersz = wiersz & "         " & FormatPercent(WykorzW(i1), 1)
+                        wiersz = wiersz & "            " & FormatPercent(WykorzU(i1), 1)
 
 
                         ' Unlike the single-profile view, the table shows the b limit only when
                         ' Liczba_przes is not 1.
-                        If bmax1(i1) > 0 And Liczba_przes <> 1 Then pytanie = pytanie & " (" & Msgtxt(20) & " b=" & Format(bmax1(i1), "###0") & " mm)"
-                        If DrukdodL1(i1) > 0 Then pytanie = pytanie & " (" & Msgtxt(20) & " L=" & Format(DrukdodL1(i1), "####0") & " mm)"
+                        If bmax1(i1) > 0 And Liczba_przes <> 1 Then wiersz = wiersz & " (" & Msgtxt(20) & " b=" & Format(bmax1(i1), "###0") & " mm)"
+                        If DrukdodL1(i1) > 0 Then wiersz = wiersz & " (" & Msgtxt(20) & " L=" & Format(DrukdodL1(i1), "####0") & " mm)"
 
-                        Print(1, "3,31.," & naszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5" & vbNewLine)
-                        Print(1, pytanie & vbNewLine)
+                        Print(1, "3,31.," & NaszFor(Akty, "##0.0") & ",1,1.6,3.4,1.,0.,0,0,0,400,5" & vbNewLine)
+                        Print(1, wiersz & vbNewLine)
                         Akty = Akty + 4.4
 
                     Next
@@ -300,19 +300,19 @@ Public Class IXREREN_Wyniki
 
             Case 3
                 Akty = Akty + 4.5
-                Print(1, "3,5.," & naszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
+                Print(1, "3,5.," & NaszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
                 Print(1, Msgtxt(17) & Msgtxt(18) & "   " & FormatPercent(WykorzW(1), 1) & vbNewLine)
                 Akty = Akty + 4.5
 
 
-                Print(1, "3,5.," & naszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
+                Print(1, "3,5.," & NaszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
                 Print(1, Msgtxt(17) & Msgtxt(19) & "   " & FormatPercent(WykorzU(1), 1) & vbNewLine)
                 Akty = Akty + 4.5
 
         End Select
         If DrukDod = 1 Then
             Akty = Akty + 4.5
-            Print(1, "3,5.," & naszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
+            Print(1, "3,5.," & NaszFor(Akty, "##0.0") & ",1,1.7,3.5,1.,0.,0,0,0,400,5" & vbNewLine)
             Print(1, Msgtxt(40) & vbNewLine)
 
         End If
@@ -353,7 +353,7 @@ Public Class IXREREN_Wyniki
         Print(1, Application.StartupPath & "\Pla1.wyd", vbNewLine)
 
         FileClose(1)
-        Zapis_dla_98BBX()
+        Zapis_dla98BP2()
 
 
 
@@ -383,7 +383,7 @@ Public Class IXREREN_Wyniki
         Print(1, Application.StartupPath & "\Pla1.wyd", vbNewLine)
 
         FileClose(1)
-        Zapis_dla_98BBX()
+        Zapis_dla98BP2()
 
 
         PidWin = Shell("""" & Application.StartupPath & "\W98_prt.exe"" """ & Application.StartupPath & "\W_KK.txt""", AppWinStyle.Hide, True, 10000)
@@ -407,7 +407,7 @@ Public Class IXREREN_Wyniki
         ' is closed.
         IXREREN_Pla_Tytul.ShowDialog()
 
-        Zapis_dla_98BBX()
+        Zapis_dla98BP2()
         PidWin = Shell("""" & Application.StartupPath & "\W98_prt.exe"" """ & Application.StartupPath & "\W_KK.txt""", AppWinStyle.Hide, True, 10000)
         fs = New FileStream(Application.StartupPath & "\$a1.emf", FileMode.Open, FileAccess.Read)
         Me.PictureBox1.Image = New Bitmap(Image.FromStream(fs))
@@ -424,7 +424,7 @@ Public Class IXREREN_Wyniki
 
         FileClose(1)
 
-        Zapis_dla_98BBX()
+        Zapis_dla98BP2()
         PidWin = Shell("""" & Application.StartupPath & "\W98_prt.exe"" """ & Application.StartupPath & "\W_KK.txt""", AppWinStyle.Hide, True, 10000)
         fs = New FileStream(Application.StartupPath & "\$a1.emf", FileMode.Open, FileAccess.Read)
         Me.PictureBox1.Image = New Bitmap(Image.FromStream(fs))
@@ -456,8 +456,8 @@ Public Class IXREREN_Wyniki
         Print(1, Application.StartupPath & "\Pla.wyd", vbNewLine)
         Print(1, Application.StartupPath & "\Pla1.wyd", vbNewLine)
         FileClose(1)
-        Zapis_dla_98BBX()
-        ' Sized from Akty after Zapis_dla_98BBX has run, so the picture matches this sheet's
+        Zapis_dla98BP2()
+        ' Sized from Akty after Zapis_dla98BP2 has run, so the picture matches this sheet's
         ' length. For example, Akty = 120 gives (120 + 5) * 5 = 625 px.
         Me.PictureBox1.Height = (Akty + 5) * 5
         Me.VScrollBar1.Top = ToolStrip1.Height
