@@ -232,9 +232,8 @@ L0:
     ''' first.
     ''' </summary>
     Public Sub Przewin(ByVal Ile_rek)
-        Dim linia
         For ll As Object = 1 To Ile_rek
-            linia = LineInput(1)
+            LineInput(1)
         Next ll
     End Sub
     Public Sub Sprawdz_dlug()

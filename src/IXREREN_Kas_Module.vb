@@ -13,7 +13,6 @@ Module IXREREN_Kas_Module
     Public Liczba_przes As Object
     Public Ssa_ob As Object
     Public Ssa_ch As Object
-    Dim rob As String
     Public Sub ZapiszK_cfg()
         FileOpen(1, Application.StartupPath & "\BP2Kas.cfg", OpenMode.Output)
 
@@ -28,8 +27,8 @@ Module IXREREN_Kas_Module
         Print(1, Ugie, "Ugiecie", vbNewLine)
         Print(1, TypWym, "Typ_Wym", vbNewLine)
         Print(1, Nr_t, "Nr_t", vbNewLine)
-        ' The two header lines carry no label, so Czytaj_cfg reads them straight into pom without
-        ' a following robstr read.
+        ' The two header lines carry no label, so Czytaj_cfg reads them straight into Nagl4 and
+        ' Nagl6 without a following robstr read.
         Print(1, Nagl4, vbNewLine)
         Print(1, Nagl6, vbNewLine)
         ' The fire limit is stored as a percentage and divided by 100 on load, e.g. 0.85 is
@@ -51,7 +50,7 @@ Module IXREREN_Kas_Module
         FileOpen(1, Application.StartupPath & "\BP2Kas.cfg", OpenMode.Input)
         ' The first line holds the language saved with these settings; it is skipped because Jezyk
         ' has already been taken from B2Main.cfg.
-        rob = LineInput(1)
+        LineInput(1)
         Input(1, Schema)
         Input(1, robstr)
         ' Schema 0, 1 and 2 give 1, 2 and 3; Schema 3 gives 4, reduced to 2.
@@ -73,10 +72,8 @@ Module IXREREN_Kas_Module
         Input(1, robstr)
         Input(1, Nr_t)
         Input(1, robstr)
-        Input(1, pom)
-        Nagl4 = pom
-        Input(1, pom)
-        Nagl6 = pom
+        Input(1, Nagl4)
+        Input(1, Nagl6)
         Input(1, Fire_yes)
         Input(1, Fire_lim)
         Input(1, robstr)
@@ -132,8 +129,7 @@ Module IXREREN_Kas_Module
     ''' 1.5 as "1,5".
     ''' </summary>
     Public Function NaszFor(ByVal liczba As Single, ByVal A As String) As String
-        rob = Format(liczba, A)
-        Return Replace(rob, ",", ".")
+        Return Replace(Format(liczba, A), ",", ".")
     End Function
 
 
@@ -159,7 +155,6 @@ Module IXREREN_Kas_Module
     Public i_ana As Object
 
     Public robstr As String
-    Public pom As String
     Public Krok As Integer
     Public rowne_2 As Boolean
     Public rowne_3 As Boolean

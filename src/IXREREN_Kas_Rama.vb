@@ -48,15 +48,15 @@ Module IXREREN_Kas_Rama
     ''' open, and LineInput throws if either ends first.
     ''' </summary>
     Private Sub PrzewinSt(Ile_rek As Integer)
-        Dim s As Object, i As Integer
+        Dim i As Integer
         '---------------------------------
         For i = 1 To Ile_rek
-            s = LineInput(1)
+            LineInput(1)
         Next i
         '------
 
         For i = 1 To Ile_rek
-            s = LineInput(2)
+            LineInput(2)
         Next i
         '--------------------------------------------------------------------
     End Sub

@@ -86,7 +86,7 @@ Public Class IXREREN_StyWyn
     End Sub
 
     Private Sub IXREREN_StyWyn_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim iRet1 As Integer, i As Integer
+        Dim i As Integer
         Dim Plik As String = ""
         Kontynuacja = True
         ' File number 1 is fixed, so FileOpen fails if that number is already open elsewhere. Only
@@ -144,7 +144,7 @@ Public Class IXREREN_StyWyn
         Zapis_dla98BP2Sty()
         ' Waits up to 10000 ms for the helper. The return value is not checked, so the preview
         ' shows whatever $a2.emf holds afterwards.
-        iRet1 = Shell("""" + Application.StartupPath + "\W98_prt.exe"" """ + Application.StartupPath + "\W_KK.txt" + """", vbHide, True, 10000)
+        Shell("""" + Application.StartupPath + "\W98_prt.exe"" """ + Application.StartupPath + "\W_KK.txt" + """", vbHide, True, 10000)
         fs = New FileStream(Application.StartupPath & "\$a2.emf", FileMode.Open, FileAccess.Read)
         PictureBox1.Image = New Bitmap(Bitmap.FromStream(fs))
         fs.Close()
@@ -255,42 +255,39 @@ Public Class IXREREN_StyWyn
     ''' reflects the current shared values.
     ''' </summary>
     Private Sub tbrDrukuj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbrDrukuj.Click
-        Dim iRet1 As Integer
         FileOpen(1, Application.StartupPath + "\W_KK.txt", OpenMode.Output) '1
         Print(1, "-1, 1.0, 0.5, 0.9", vbCrLf)
         Print(1, Application.StartupPath + "\B2_St.wyd", vbCrLf)
         Print(1, Application.StartupPath + "\B2_St1.wyd", vbCrLf)
         FileClose(1)
         Zapis_dla98BP2Sty()
-        iRet1 = Shell("""" + Application.StartupPath + "\W98_prt.exe"" """ + Application.StartupPath + "\W_KK.txt" + """", vbHide, True, 10000)
+        Shell("""" + Application.StartupPath + "\W98_prt.exe"" """ + Application.StartupPath + "\W_KK.txt" + """", vbHide, True, 10000)
         fs = New FileStream(Application.StartupPath & "\$a2.emf", FileMode.Open, FileAccess.Read)
         PictureBox1.Image = New Bitmap(Bitmap.FromStream(fs))
         fs.Close()
     End Sub
 
     Private Sub tbrDrukujw_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbrDrukujw.Click
-        Dim iRet1 As Integer
         FileOpen(1, Application.StartupPath + "\W_KK.txt", OpenMode.Output) '1
         Print(1, "1, 1.0, 0.5, 0.9", vbCrLf)
         Print(1, Application.StartupPath + "\B2_St.wyd", vbCrLf)
         Print(1, Application.StartupPath + "\B2_St1.wyd", vbCrLf)
         FileClose(1)
         Zapis_dla98BP2Sty()
-        iRet1 = Shell("""" + Application.StartupPath + "\W98_prt.exe"" """ + Application.StartupPath + "\W_KK.txt" + """", vbHide, True, 10000)
+        Shell("""" + Application.StartupPath + "\W98_prt.exe"" """ + Application.StartupPath + "\W_KK.txt" + """", vbHide, True, 10000)
         fs = New FileStream(Application.StartupPath & "\$a2.emf", FileMode.Open, FileAccess.Read)
         PictureBox1.Image = New Bitmap(Bitmap.FromStream(fs))
         fs.Close()
     End Sub
 
     Private Sub tbrZapiszEMF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbrZapiszEMF.Click
-        Dim iRet1 As Integer
         FileOpen(1, Application.StartupPath + "\W_KK.txt", OpenMode.Output) '1
         Print(1, "2, 1.0, 0.5, 0.9", vbCrLf)
         Print(1, Application.StartupPath + "\B2_St.wyd", vbCrLf)
         Print(1, Application.StartupPath + "\B2_St1.wyd", vbCrLf)
         FileClose(1)
         Zapis_dla98BP2Sty()
-        iRet1 = Shell("""" + Application.StartupPath + "\W98_prt.exe"" """ + Application.StartupPath + "\W_KK.txt" + """", vbHide, True, 10000)
+        Shell("""" + Application.StartupPath + "\W98_prt.exe"" """ + Application.StartupPath + "\W_KK.txt" + """", vbHide, True, 10000)
         fs = New FileStream(Application.StartupPath & "\$a2.emf", FileMode.Open, FileAccess.Read)
         PictureBox1.Image = New Bitmap(Bitmap.FromStream(fs))
         fs.Close()

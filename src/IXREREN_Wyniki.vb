@@ -342,7 +342,6 @@ Public Class IXREREN_Wyniki
     End Sub
 
     Private Sub tbrDrukuj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbrDrukuj.Click
-        Dim PidWin As Integer
 
         FileOpen(1, Application.StartupPath & "\W_KK.txt", OpenMode.Output)
         ' Each handler writes the same three lines and differs only in the first field: -1 for the
@@ -359,7 +358,7 @@ Public Class IXREREN_Wyniki
 
         ' The engine runs hidden. Shell waits up to 10000 ms for it to finish before $a1.emf is
         ' opened, and FileMode.Open throws if that file does not exist.
-        PidWin = Shell("""" & Application.StartupPath & "\W98_prt.exe"" """ & Application.StartupPath & "\W_KK.txt""", AppWinStyle.Hide, True, 10000)
+        Shell("""" & Application.StartupPath & "\W98_prt.exe"" """ & Application.StartupPath & "\W_KK.txt""", AppWinStyle.Hide, True, 10000)
         fs = New FileStream(Application.StartupPath & "\$a1.emf", FileMode.Open, FileAccess.Read)
         Me.PictureBox1.Image = New Bitmap(Image.FromStream(fs))
         fs.Close()
@@ -375,7 +374,6 @@ Public Class IXREREN_Wyniki
 
 
     Private Sub tbrZapiszEMF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbrZapiszEMF.Click
-        Dim PidWin As Integer
 
         FileOpen(1, Application.StartupPath & "\W_KK.txt", OpenMode.Output)
         Print(1, "2, 1.0, 0.5, 0.9", vbNewLine)
@@ -386,14 +384,13 @@ Public Class IXREREN_Wyniki
         Zapis_dla98BP2()
 
 
-        PidWin = Shell("""" & Application.StartupPath & "\W98_prt.exe"" """ & Application.StartupPath & "\W_KK.txt""", AppWinStyle.Hide, True, 10000)
+        Shell("""" & Application.StartupPath & "\W98_prt.exe"" """ & Application.StartupPath & "\W_KK.txt""", AppWinStyle.Hide, True, 10000)
         fs = New FileStream(Application.StartupPath & "\$a1.emf", FileMode.Open, FileAccess.Read)
         Me.PictureBox1.Image = New Bitmap(Image.FromStream(fs))
         fs.Close()
     End Sub
 
     Private Sub tbrKoment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbrKoment.Click
-        Dim PidWin As Integer
         'okno z komentarzem
         FileOpen(1, Application.StartupPath & "\W_KK.txt", OpenMode.Output)
         Print(1, "-2, 1.0, 0.5, 0.9", vbNewLine)
@@ -408,14 +405,13 @@ Public Class IXREREN_Wyniki
         IXREREN_Pla_Tytul.ShowDialog()
 
         Zapis_dla98BP2()
-        PidWin = Shell("""" & Application.StartupPath & "\W98_prt.exe"" """ & Application.StartupPath & "\W_KK.txt""", AppWinStyle.Hide, True, 10000)
+        Shell("""" & Application.StartupPath & "\W98_prt.exe"" """ & Application.StartupPath & "\W_KK.txt""", AppWinStyle.Hide, True, 10000)
         fs = New FileStream(Application.StartupPath & "\$a1.emf", FileMode.Open, FileAccess.Read)
         Me.PictureBox1.Image = New Bitmap(Image.FromStream(fs))
         fs.Close()
     End Sub
 
     Private Sub tbrDrukujw_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbrDrukujw.Click
-        Dim PidWin As Integer
         'wydruk na dowolnej drukarce
         FileOpen(1, Application.StartupPath & "\W_KK.txt", OpenMode.Output)
         Print(1, "1, 1.0, 0.5, 0.9", vbNewLine)
@@ -425,7 +421,7 @@ Public Class IXREREN_Wyniki
         FileClose(1)
 
         Zapis_dla98BP2()
-        PidWin = Shell("""" & Application.StartupPath & "\W98_prt.exe"" """ & Application.StartupPath & "\W_KK.txt""", AppWinStyle.Hide, True, 10000)
+        Shell("""" & Application.StartupPath & "\W98_prt.exe"" """ & Application.StartupPath & "\W_KK.txt""", AppWinStyle.Hide, True, 10000)
         fs = New FileStream(Application.StartupPath & "\$a1.emf", FileMode.Open, FileAccess.Read)
         Me.PictureBox1.Image = New Bitmap(Image.FromStream(fs))
         fs.Close()
@@ -433,7 +429,6 @@ Public Class IXREREN_Wyniki
     End Sub
 
     Private Sub IXREREN_Wyniki_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim PidWin As Integer
         Me.Text = If(Produkt = 0, "Blachprofil 2", "Impro")
 
         ' tbrStyki is enabled only when Szuka is not 2 and KodPrzes is not 0.
@@ -470,7 +465,7 @@ Public Class IXREREN_Wyniki
         Me.VScrollBar1.Left = PictureBox1.Width
         Clipboard.Clear()
 
-        PidWin = Shell("""" & Application.StartupPath & "\W98_prt.exe"" """ & Application.StartupPath & "\W_KK.txt""", AppWinStyle.Hide, True, 10000)
+        Shell("""" & Application.StartupPath & "\W98_prt.exe"" """ & Application.StartupPath & "\W_KK.txt""", AppWinStyle.Hide, True, 10000)
         fs = New FileStream(Application.StartupPath & "\$a1.emf", FileMode.Open, FileAccess.Read)
         Me.PictureBox1.Image = New Bitmap(Image.FromStream(fs))
         fs.Close()
