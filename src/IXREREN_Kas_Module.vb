@@ -23,7 +23,7 @@ Module IXREREN_Kas_Module
         ' Each line holds its values followed by a label; Czytaj_cfg reads the values and discards
         ' the label into robstr, so any change to field order here must be mirrored there.
         Print(1, NaszFor(Obc_ob, "###.000"), NaszFor(Obc_ch, "###.000"), "Parcie", vbNewLine)
-        Print(1, NaszFor(CSng(Ssa_ob), "###.000"), NaszFor(CSng(Ssa_ch), "###.000"), "Ssanie", vbNewLine)
+        Print(1, NaszFor(Ssa_ob, "###.000"), NaszFor(Ssa_ch, "###.000"), "Ssanie", vbNewLine)
         Print(1, Ugie, "Ugiecie", vbNewLine)
         Print(1, TypWym, "Typ_Wym", vbNewLine)
         Print(1, Nr_t, "Nr_t", vbNewLine)

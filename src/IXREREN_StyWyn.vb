@@ -99,13 +99,13 @@ Public Class IXREREN_StyWyn
 
         ' Gives 5 pixels per unit of Akty plus 5 units of margin, e.g. Akty = 90 gives 475 px.
         ' Akty is read before Zapis_dla98BP2Sty resets it to 25 and advances it.
-        PictureBox1.Height = CInt((Akty + 5) * 5) '3mm >pix
+        PictureBox1.Height = (Akty + 5) * 5 '3mm >pix
         VScrollBar1.Top = ToolStrip1.Height
         VScrollBar1.Height = Me.Height - ToolStrip1.Height - 50
         VScrollBar1.Minimum = -ToolStrip1.Height
         ' The range stops 76% of the form height short of the image height, e.g. a 475 px image on
         ' a 500 px form gives 475 - 380 = 95.
-        VScrollBar1.Maximum = CInt(PictureBox1.Height - 0.76 * Me.Height)
+        VScrollBar1.Maximum = PictureBox1.Height - 0.76 * Me.Height
         VScrollBar1.Left = PictureBox1.Width
 
         Select Case Jezyk
@@ -165,9 +165,9 @@ Public Class IXREREN_StyWyn
         ' Only TypSt 0 and 1 choose a title, and the body below branches only on these two values.
         Select Case TypSt
             Case 0
-                Nazwapliku = CType(MsgtxtSty(1), String)
+                Nazwapliku = MsgtxtSty(1)
             Case 1
-                Nazwapliku = CType(MsgtxtSty(10), String)
+                Nazwapliku = MsgtxtSty(10)
         End Select
 
         ka1.WriteLine("3,3.," & NaszFor(Akty, "##0.0") & ",1,2.7,5.5,1.,0.,0,0,0,700,5")
