@@ -14,7 +14,7 @@ Public Class IXREREN_StyWyn
     ''' </summary>
     Sub GlowkaWL()
         Dim i As Integer
-        Dim Msgtxt As String
+        Dim Czas As String
         For i = 1 To 2
             If (i = 1) Then
                 ka1 = New StreamWriter(Application.StartupPath + "\B2_St1.wyd", False, System.Text.Encoding.Unicode)
@@ -41,8 +41,8 @@ Public Class IXREREN_StyWyn
             ka1.WriteLine("3,144.5,7.5,1,1.6,3.5,1.,0.,0,0,0,400,5")
             ' TimeString is "HH:mm:ss". Dropping the last 3 characters leaves hours and minutes,
             ' e.g. "14:05:37" becomes "14:05".
-            Msgtxt = Mid(TimeString, 1, Len(TimeString) - 3)
-            ka1.WriteLine(Format(Now, "dd/MM/yy") & "   " & Msgtxt)
+            Czas = Mid(TimeString, 1, Len(TimeString) - 3)
+            ka1.WriteLine(Format(Now, "dd/MM/yy") & "   " & Czas)
             ' This extra record goes into both header files, only for Jezyk = 3, and comes ahead
             ' of the version text.
             If (Jezyk = 3) Then
@@ -124,14 +124,14 @@ Public Class IXREREN_StyWyn
             Case 6
                 Plik = Application.StartupPath + "\B2_StSK.txt"
         End Select
-        Dim malarr() As String
-        malarr = System.IO.File.ReadAllLines(Plik)
+        Dim Linie() As String
+        Linie = System.IO.File.ReadAllLines(Plik)
         i = 0
         ' Moves the non-blank lines to the front, keeping their order. i ends as their count, and
         ' slots from i onward keep their old text.
-        For w = 0 To malarr.Length - 1
-            If malarr(w).Trim().Length > 0 Then
-                malarr(i) = malarr(w)
+        For w = 0 To Linie.Length - 1
+            If Linie(w).Trim().Length > 0 Then
+                Linie(i) = Linie(w)
                 i += 1
             End If
         Next
@@ -139,7 +139,7 @@ Public Class IXREREN_StyWyn
         ' lines, and 11 non-blank ones for every entry to be real text. Index 0 and 12 are not set
         ' here.
         For j = 1 To 11
-            MsgtxtSty(j) = malarr(j - 1)
+            MsgtxtSty(j) = Linie(j - 1)
         Next
         Zapis_dla98BP2Sty()
         ' Waits up to 10000 ms for the helper. The return value is not checked, so the preview
