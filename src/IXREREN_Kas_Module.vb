@@ -198,13 +198,10 @@ Module IXREREN_Kas_Module
     Public StalWyb(4)
     Public Lista_blach(50)
     Public LSt(3)
-    ''' <summary>
-    ''' The upper bound is 10, giving indices 0 to 10.
-    ''' </summary>
-    Public MD(50 - 40) As Double
+    Public MD(10) As Double
     Public MS(11) As Double       'Dla zaokrągleń - nowa procedura 
     Public RR(11) As Double
-    Public MD_CH(50 - 40) As Double
+    Public MD_CH(10) As Double
     Public IleMat(20)
     Public Typ(50)
     Public bk(50)
